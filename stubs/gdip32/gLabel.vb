@@ -58,6 +58,11 @@ Public Class gLabel
         Invalidate()
     End Sub
 
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        tmPulse.Dispose()
+        MyBase.Dispose(disposing)
+    End Sub
+
     Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
         bLit = MouseOver
         Invalidate()
