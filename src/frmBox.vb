@@ -3,7 +3,7 @@ Public Class frmBox
     Private Declare Function PostMessage Lib "user32" Alias "PostMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lParam As Long) As Long
     Private Declare Function SendMessage Lib "user32" Alias "SendMessageA" (ByVal hwnd As Long, ByVal wMsg As Long, ByVal wParam As Long, ByVal lParam As Long) As Long
     Private Declare Function SetParent Lib "user32" (ByVal hWndChild As Long, ByVal hWndNewParent As Long) As Long
-    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As Long) As Long
+    Private Declare Function SetForegroundWindow Lib "user32" (ByVal hwnd As IntPtr) As Integer
 
     '핫키 사용
     Declare Function RegisterHotKey Lib "user32" (ByVal hWnd As Integer, ByVal id As Integer, ByVal fsModifiers As Integer, ByVal vk As Integer) As Integer
@@ -27,7 +27,7 @@ Public Class frmBox
     Protected Overrides Sub WndProc(ByRef m As System.Windows.Forms.Message)
         If m.Msg = WM_HOTKEY Then
             If m.WParam = CType(1, IntPtr) Then
-                SetForegroundWindow(CLng(Me.Handle))
+                SetForegroundWindow(Me.Handle)
                 Me.Size = New Size(351, 21)
                 Me.Focus()
                 txtInput.Focus()
@@ -101,7 +101,7 @@ Public Class frmBox
                 Me.Size = New Size(18, 21)
 
                 If hFound <> 0 Then
-                    SetForegroundWindow(hFound)
+                    SetForegroundWindow(New IntPtr(CInt(hFound)))
                 End If
             End If
             ' The box is cleared after every Enter, whatever was typed.

@@ -242,9 +242,10 @@ Public Class frmGuGae
         ' Captured before this form becomes TopMost so focus can be handed back afterwards.
         hWnd = GetForegroundWindow
 
-        GetWindowRect(FindWindow("Valve001", "Mabinogi: Heroes"), wndRect)
-        ' Centers the notice on the bottom edge of the game window. For example, Left 0, Width
-        ' 1024 and form width 312 give X 356.
+        If GetWindowRect(FindWindow("Valve001", "Mabinogi: Heroes"), wndRect) = IntPtr.Zero Then wndRect = Screen.PrimaryScreen.WorkingArea
+        ' Centers the notice on the bottom edge of the game window, or of the screen's working area
+        ' while the game window is not open. For example, Left 0, Width 1024 and form width 312
+        ' give X 356.
         Me.Location = New Point(wndRect.Left + (wndRect.Width / 2 - Me.Width / 2), _
                                  wndRect.Top + wndRect.Height - Me.Height) ' 위치를 항상 정해준다.
 

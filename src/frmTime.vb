@@ -7,18 +7,19 @@ Imports System.Drawing
 ''' </summary>
 Public Class frmTime
     Private Sub tmNow_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmNow.Tick
+        Dim tNow As Date = Now
         ' Worked example at 12:54:30: "5분 29초 남음" (59 - 54, 59 - 30). The departure label uses the
-        ' same seconds with 4 - (Minute Mod 5), so at minute 7 it shows 2 minutes. Each Now call
-        ' reads the clock again.
-        lbRem.Text = 59 - Now.Minute & "분 " & 59 - Now.Second & "초 남음"
+        ' same seconds with 4 - (Minute Mod 5), so at minute 7 it shows 2 minutes. They all use
+        ' one clock reading, so minutes and seconds agree across a minute boundary.
+        lbRem.Text = 59 - tNow.Minute & "분 " & 59 - tNow.Second & "초 남음"
         '5분을 남았을때 깜깜.
-        lbRem.Pulse = IIf(59 - Now.Minute <= 5, True, False)
+        lbRem.Pulse = IIf(59 - tNow.Minute <= 5, True, False)
         ' The warning starts when 59 - Minute <= 5, so it covers minutes 54 through 59. IIf
         ' returns Object and evaluates both branches. The assignments to Pulse and ForeColor
         ' depend on implicit conversion from Object.
-        lbRem.ForeColor = IIf(59 - Now.Minute <= 5, Color.Red, Color.White)
+        lbRem.ForeColor = IIf(59 - tNow.Minute <= 5, Color.Red, Color.White)
         '5분에 한번씩 변한다.
-        gMAcha.Text = 4 - (Now.Minute Mod 5) & "분 " & 59 - Now.Second & "초 남음"
+        gMAcha.Text = 4 - (tNow.Minute Mod 5) & "분 " & 59 - tNow.Second & "초 남음"
 
         ' The branches in each day cover every hour from 0 to 23, so every tick overwrites lbCamp.
         ' The designer text "없음" shows only until the first tick. The slots from 3 to 5, 5 to 7, 9

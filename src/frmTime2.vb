@@ -1,18 +1,20 @@
 Public Class frmTime2
 
     Private Sub tmNow_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmNow.Tick
+        Dim tNow As Date = Now
 
         ' Both values count down to the next full hour. For example, 12:40:15 shows "19분 44초 남음".
-        ' The timer keeps its default interval, so the text refreshes several times a second.
-        lbRem.Text = CStr(59 - Now.Minute) & "분 " & CStr(59 - Now.Second) & "초 남음"
+        ' The timer keeps its default interval, so the text refreshes several times a second. One
+        ' clock reading serves every label, so minutes and seconds agree across a minute boundary.
+        lbRem.Text = CStr(59 - tNow.Minute) & "분 " & CStr(59 - tNow.Second) & "초 남음"
         ' This covers the last six minutes of the hour, from minute 54, which reads "5분", through
         ' minute 59, which reads "0분". In that window the label pulses and turns red.
-        lbRem.Pulse = IIf(59 - Now.Minute <= 5, True, False)
-        lbRem.ForeColor = IIf(59 - Now.Minute <= 5, Color.Red, Color.White)
+        lbRem.Pulse = IIf(59 - tNow.Minute <= 5, True, False)
+        lbRem.ForeColor = IIf(59 - tNow.Minute <= 5, Color.Red, Color.White)
         ' Departures fall on minutes divisible by five. For example, at 12:43:20, 43 Mod 5 is 3,
         ' so the label shows "1분 39초 남음". The seconds part is the same one used for the hourly
         ' countdown.
-        gMAcha.Text = CStr((4 - (Now.Minute Mod 5))) & "분 " & CStr(59 - Now.Second) & "초 남음"
+        gMAcha.Text = CStr((4 - (tNow.Minute Mod 5))) & "분 " & CStr(59 - tNow.Second) & "초 남음"
 
         'DayOfWeek 0이 일요일, 6이 토요일
         Select Case Now.DayOfWeek

@@ -54,6 +54,9 @@ Public Class frmUser
             lbTypeNSex.Text = ""
             lbGuild.Text = ""
             lbLink.Text = ""
+            sNick = ""
+            oID = ""
+            Me.Text = "유저 검색"
             Exit Sub
         End If
 
@@ -132,8 +135,8 @@ Err:    lbMotto.Text = ""
 
         tempStr = ""
         ' Bytes come from the system ANSI code page, so the escapes depend on that setting. Every
-        ' byte, ASCII included, is escaped.
-        chars = System.Text.Encoding.Default.GetBytes(strVar)
+        ' byte, ASCII included, is escaped. Nothing counts as an empty string.
+        chars = System.Text.Encoding.Default.GetBytes(If(strVar, ""))
 
         For k = 0 To UBound(chars)
             tempStr = tempStr & "%" & Hex(chars(k))
@@ -159,8 +162,8 @@ Err:    lbMotto.Text = ""
     End Sub
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        ' sNick and oID hold whatever the last search that reached parsing left. A not-found page
-        ' exits before reassigning them.
+        ' sNick and oID hold what the last search found; before any search and after a not-found
+        ' page they are empty.
         Dim HTML As String =
                 "http://www.inven.co.kr/board/powerbbs.php?name=subjcont&keyword=" & incoding(sNick) & "&x=0&y=0&come_idx=2093&iskin=&p=1&query=list&my=&category=&sort=PID&orderby=&sterm="
         System.Diagnostics.Process.Start(HTML)

@@ -63,6 +63,14 @@ Public Class UserTests
     End Sub
 
     <Fact>
+    Public Sub Nickname_search_before_any_lookup_reaches_the_browser_call()
+        Dim f As New telrafen.frmUser
+        Dim ex As Exception = Record.Exception(Sub() Raise(f, "Button2_Click"))
+        ' Process.Start(url) throws Win32Exception under this Mono.
+        Assert.True(ex Is Nothing OrElse TypeOf ex.InnerException Is ComponentModel.Win32Exception, ex?.ToString())
+    End Sub
+
+    <Fact>
     Public Sub Incoding_escapes_every_byte()
         Assert.Equal("%41%EA%B0%80", New telrafen.frmUser().incoding("A가"))
     End Sub

@@ -73,7 +73,7 @@ long GetForegroundWindow(void)
     return focus == PointerRoot ? 0 : focus;
 }
 
-long SetForegroundWindow(long hwnd)
+int SetForegroundWindow(long hwnd)
 {
     if (!hwnd || !display())
         return 0;
