@@ -6,7 +6,7 @@ Public Class frmTime2
         ' Both values count down to the next full hour. For example, 12:40:15 shows "19분 44초 남음".
         ' The timer keeps its default interval, so the text refreshes several times a second. One
         ' clock reading serves every label, so minutes and seconds agree across a minute boundary.
-        lbRem.Text = CStr(59 - tNow.Minute) & "분 " & CStr(59 - tNow.Second) & "초 남음"
+        lbRem.Text = 59 - tNow.Minute & "분 " & 59 - tNow.Second & "초 남음"
         ' This covers the last six minutes of the hour, from minute 54, which reads "5분", through
         ' minute 59, which reads "0분". In that window the label pulses and turns red.
         lbRem.Pulse = IIf(59 - tNow.Minute <= 5, True, False)
@@ -14,16 +14,15 @@ Public Class frmTime2
         ' Departures fall on minutes divisible by five. For example, at 12:43:20, 43 Mod 5 is 3,
         ' so the label shows "1분 39초 남음". The seconds part is the same one used for the hourly
         ' countdown.
-        gMAcha.Text = CStr((4 - (tNow.Minute Mod 5))) & "분 " & CStr(59 - tNow.Second) & "초 남음"
+        gMAcha.Text = 4 - (tNow.Minute Mod 5) & "분 " & 59 - tNow.Second & "초 남음"
 
-        'DayOfWeek 0이 일요일, 6이 토요일
         Select Case Now.DayOfWeek
             ' Each weekday has its own table in two-hour blocks starting at odd hours. Hours 23
             ' and 0 always show "힘", so that block runs across midnight. Every hour from 0 to 23
             ' is matched, so lbCamp is set on every tick. The buff at 13 and 19 on one day is the
             ' buff at 1 and 7 on the next, and Saturday wraps to Sunday. Keep that rotation when
             ' editing one day.
-            Case 0
+            Case DayOfWeek.Sunday
                 If (1 <= Now.Hour And Now.Hour < 3) Then
                     lbCamp.Text = "방어력"
                 ElseIf (3 <= Now.Hour And Now.Hour < 5) Then
@@ -52,7 +51,7 @@ Public Class frmTime2
                     lbCamp.Text = "힘"
                 End If
 
-            Case 1
+            Case DayOfWeek.Monday
                 If (1 <= Now.Hour And Now.Hour < 3) Then
                     lbCamp.Text = "갑옷 보호"
                 ElseIf (3 <= Now.Hour And Now.Hour < 5) Then
@@ -81,7 +80,7 @@ Public Class frmTime2
                     lbCamp.Text = "힘"
                 End If
 
-            Case 2
+            Case DayOfWeek.Tuesday
                 If (1 <= Now.Hour And Now.Hour < 3) Then
                     lbCamp.Text = "최대 HP"
                 ElseIf (3 <= Now.Hour And Now.Hour < 5) Then
@@ -110,7 +109,7 @@ Public Class frmTime2
                     lbCamp.Text = "힘"
                 End If
 
-            Case 3
+            Case DayOfWeek.Wednesday
                 If (1 <= Now.Hour And Now.Hour < 3) Then
                     lbCamp.Text = "최대 스테미너"
                 ElseIf (3 <= Now.Hour And Now.Hour < 5) Then
@@ -139,7 +138,7 @@ Public Class frmTime2
                     lbCamp.Text = "힘"
                 End If
 
-            Case 4
+            Case DayOfWeek.Thursday
                 If (1 <= Now.Hour And Now.Hour < 3) Then
                     lbCamp.Text = "SP 회복"
                 ElseIf (3 <= Now.Hour And Now.Hour < 5) Then
@@ -168,7 +167,7 @@ Public Class frmTime2
                     lbCamp.Text = "힘"
                 End If
 
-            Case 5
+            Case DayOfWeek.Friday
                 If (1 <= Now.Hour And Now.Hour < 3) Then
                     lbCamp.Text = "생명력 회복"
                 ElseIf (3 <= Now.Hour And Now.Hour < 5) Then
@@ -197,7 +196,7 @@ Public Class frmTime2
                     lbCamp.Text = "힘"
                 End If
 
-            Case 6
+            Case DayOfWeek.Saturday
                 If (1 <= Now.Hour And Now.Hour < 3) Then
                     lbCamp.Text = "공격력"
                 ElseIf (3 <= Now.Hour And Now.Hour < 5) Then
