@@ -13,10 +13,8 @@ Public Class frmTime
         ' one clock reading, so minutes and seconds agree across a minute boundary.
         lbRem.Text = 59 - tNow.Minute & "분 " & 59 - tNow.Second & "초 남음"
         '5분을 남았을때 깜깜.
-        lbRem.Pulse = IIf(59 - tNow.Minute <= 5, True, False)
-        ' The warning starts when 59 - Minute <= 5, so it covers minutes 54 through 59. IIf
-        ' returns Object and evaluates both branches. The assignments to Pulse and ForeColor
-        ' depend on implicit conversion from Object.
+        lbRem.Pulse = 59 - tNow.Minute <= 5
+        ' The warning starts when 59 - Minute <= 5, so it covers minutes 54 through 59.
         lbRem.ForeColor = IIf(59 - tNow.Minute <= 5, Color.Red, Color.White)
         '5분에 한번씩 변한다.
         gMAcha.Text = 4 - (tNow.Minute Mod 5) & "분 " & 59 - tNow.Second & "초 남음"

@@ -9,7 +9,7 @@ Public Class frmTime2
         lbRem.Text = 59 - tNow.Minute & "분 " & 59 - tNow.Second & "초 남음"
         ' This covers the last six minutes of the hour, from minute 54, which reads "5분", through
         ' minute 59, which reads "0분". In that window the label pulses and turns red.
-        lbRem.Pulse = IIf(59 - tNow.Minute <= 5, True, False)
+        lbRem.Pulse = 59 - tNow.Minute <= 5
         lbRem.ForeColor = IIf(59 - tNow.Minute <= 5, Color.Red, Color.White)
         ' Departures fall on minutes divisible by five. For example, at 12:43:20, 43 Mod 5 is 3,
         ' so the label shows "1분 39초 남음". The seconds part is the same one used for the hourly
