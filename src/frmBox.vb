@@ -50,9 +50,8 @@ Public Class frmBox
 
     Private Sub txtInput_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtInput.KeyPress
         Dim bFind As Boolean
-        Dim hFound As String
-        If e.KeyChar = Microsoft.VisualBasic.ChrW(Keys.Enter) Then
-            Const NullHWND As Integer = 0
+        Dim hFound As IntPtr
+        If e.KeyChar = ChrW(Keys.Enter) Then
             Dim ClassName, WindowName As String
 
             ' Each of these words toggles the timer window: it closes if its handle exists,
@@ -96,12 +95,11 @@ Public Class frmBox
             If bFind = False Then
                 ClassName = "Valve001"
                 WindowName = "Mabinogi: Heroes"
-                hFound = CStr(NullHWND)
-                hFound = CStr(CInt(FindWindow(ClassName, WindowName)))
+                hFound = FindWindow(ClassName, WindowName)
                 Me.Size = New Size(18, 21)
 
-                If hFound <> 0 Then
-                    SetForegroundWindow(New IntPtr(CInt(hFound)))
+                If hFound <> IntPtr.Zero Then
+                    SetForegroundWindow(hFound)
                 End If
             End If
             ' The box is cleared after every Enter, whatever was typed.
