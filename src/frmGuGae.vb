@@ -268,10 +268,7 @@ Public Class frmGuGae
 
     Private Sub messageLabel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles messageLabel.Click
         ' 이앙 링크 클릭 이벤트. 시스템의 기본 브라우저 실행해서 열어준다.
-        Dim myTarget As String
-
-        myTarget = cURL
-        System.Diagnostics.Process.Start(myTarget)
+        System.Diagnostics.Process.Start(cURL)
     End Sub
 
     ''' <summary>
