@@ -164,15 +164,15 @@ Err:    lbMotto.Text = ""
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         ' sNick and oID hold what the last search found; before any search and after a not-found
         ' page they are empty.
-        Dim HTML As String =
+        Dim sURL As String =
                 "http://www.inven.co.kr/board/powerbbs.php?name=subjcont&keyword=" & incoding(sNick) & "&x=0&y=0&come_idx=2093&iskin=&p=1&query=list&my=&category=&sort=PID&orderby=&sterm="
-        System.Diagnostics.Process.Start(HTML)
+        System.Diagnostics.Process.Start(sURL)
     End Sub
 
     Private Sub Button3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button3.Click
-        Dim HTML As String =
+        Dim sURL As String =
                 "http://www.inven.co.kr/board/powerbbs.php?name=subjcont&keyword=" & oID & "&x=0&y=0&come_idx=2093&iskin=&p=1&query=list&my=&category=&sort=PID&orderby=&sterm="
-        System.Diagnostics.Process.Start(HTML)
+        System.Diagnostics.Process.Start(sURL)
     End Sub
 
     Private Sub lbTitle_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles lbTitle.Click
